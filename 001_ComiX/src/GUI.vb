@@ -59,6 +59,11 @@ Public Class GUI
             'Set MonthCalender Max Date For Today
             MC.MaxDate = Date.Today
 
+            ' MC sits over the tsL4 spacer. Mono lays separators out 6 pixels wide, so the spacer
+            ' is widened to MC's width, else MC hides the buttons after it.
+            tsL4.Margin = New Padding(0, 0, MC.Width - tsL4.Bounds.Width, 0)
+            MC.Left = tsL4.Bounds.Left
+
             'Call Settings
             LoadSettings()
 
@@ -1327,7 +1332,7 @@ Public Class GUI
                 End If
 
                 'File exists. Load image
-                pCS.Image = Image.FromFile(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)))
             Else
                 ' go_File has not read its length yet, so the checks after the download see the
                 ' new file's size. If DDL could not even create the file, reading Length raises
@@ -1355,7 +1360,7 @@ Public Class GUI
                     End If
 
                     'Load Image
-                    pCS.Image = Image.FromFile(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                    pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)))
                 End If
             End If
 

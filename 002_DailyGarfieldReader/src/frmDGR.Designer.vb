@@ -155,7 +155,7 @@ Partial Class frmDGR
         '
         Me.gCal.CalendarFont = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte), True)
         Me.gCal.CalendarForeColor = System.Drawing.SystemColors.WindowText
-        Me.gCal.CalendarMonthBackground = System.Drawing.Color.Transparent
+        Me.gCal.CalendarMonthBackground = System.Drawing.SystemColors.Window
         Me.gCal.CalendarTitleBackColor = System.Drawing.SystemColors.WindowText
         Me.gCal.CalendarTitleForeColor = System.Drawing.SystemColors.HighlightText
         Me.gCal.Cursor = System.Windows.Forms.Cursors.Hand

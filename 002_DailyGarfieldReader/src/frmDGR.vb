@@ -69,7 +69,7 @@ Public Class frmDGR
             If System.IO.File.Exists(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione) Then
                 gPic.Visible = False
                 pGarfield.Visible = True
-                pGarfield.Image = Image.FromFile(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)
+                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)))
             ElseIf System.IO.File.Exists(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione) = False Then
                 If System.IO.Directory.Exists(Application.StartupPath & "\Garfield\" & GressioneDir) Then
                     wC.DownloadFile(GURL & GressioneDir & Gressione, Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)
@@ -80,7 +80,7 @@ Public Class frmDGR
                 End If
                 gPic.Visible = False
                 pGarfield.Visible = True
-                pGarfield.Image = Image.FromFile(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)
+                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)))
             End If
 
             ' The window follows the image size. A 600x179 strip gives a 610x257 window.
