@@ -12,10 +12,7 @@ Public Class ComiXTests
     Private ReadOnly SettingsFile As String = Path.Combine(Here, "settings.ini")
 
     Public Sub New()
-        If Directory.Exists(Cached("")) Then Directory.Delete(Cached(""), True)
-        For Each Strip As String In Directory.GetFiles(ServerFolder, "*", SearchOption.AllDirectories)
-            File.Delete(Strip)
-        Next
+        Reset(Cached(""))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -23,7 +20,7 @@ Public Class ComiXTests
             Window.Dispose()
         Next
         If Main IsNot Nothing Then Main.Dispose()
-        If Directory.Exists(Cached("")) Then Directory.Delete(Cached(""), True)
+        Reset(Cached(""))
         File.Delete(SettingsFile)
     End Sub
 

@@ -11,16 +11,13 @@ Public Class DailyGarfieldReaderTests
     Private Reader As frmDGR
 
     Public Sub New()
-        If Directory.Exists(Cached("")) Then Directory.Delete(Cached(""), True)
-        For Each Strip As String In Directory.GetFiles(ServerFolder, "*", SearchOption.AllDirectories)
-            File.Delete(Strip)
-        Next
+        Reset(Cached(""))
         Registry.CurrentUser.DeleteSubKeyTree("Software\DGR", False)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Reader IsNot Nothing Then Reader.Dispose()
-        If Directory.Exists(Cached("")) Then Directory.Delete(Cached(""), True)
+        Reset(Cached(""))
         Registry.CurrentUser.DeleteSubKeyTree("Software\DGR", False)
     End Sub
 
@@ -123,7 +120,7 @@ Public Class DailyGarfieldReaderTests
     Public Sub ExitSavesTheDateAndPositionAndTheNextStartRestoresThem()
         Dim Program As Process = StartProgram("DailyGarfieldReader.exe", "Daily Garfield Reader")
         SendKey("Daily Garfield Reader", "ctrl+p")
-        Xdotool("windowmove " & Xdotool("search --name ""Daily Garfield Reader""").Split(CChar(vbLf))(0) & " 220 180")
+        Xdotool("windowmove " & WindowOf("Daily Garfield Reader") & " 220 180")
         Pump(500)
         SendKey("Daily Garfield Reader", "ctrl+e")
         Assert.True(Program.WaitForExit(10000))

@@ -66,9 +66,22 @@ Public Module Helpers
         End Using
     End Function
 
+    ''' <summary>The X window of the first window with that title.</summary>
+    Public Function WindowOf(ByVal Title As String) As String
+        Return Xdotool("search --name """ & Title & """").Split(CChar(vbLf))(0)
+    End Function
+
     ''' <summary>Sends an X key event, such as ctrl+e, to the first window with that title.</summary>
     Public Sub SendKey(ByVal Title As String, ByVal Key As String)
-        Xdotool("key --window " & Xdotool("search --name """ & Title & """").Split(CChar(vbLf))(0) & " " & Key)
+        Xdotool("key --window " & WindowOf(Title) & " " & Key)
+    End Sub
+
+    ''' <summary>Removes a program's cache folder and the stand-in's strips.</summary>
+    Public Sub Reset(ByVal CacheFolder As String)
+        If Directory.Exists(CacheFolder) Then Directory.Delete(CacheFolder, True)
+        For Each Strip As String In Directory.GetFiles(ServerFolder, "*", SearchOption.AllDirectories)
+            File.Delete(Strip)
+        Next
     End Sub
 
 End Module
