@@ -168,10 +168,11 @@ Public Class ComiXTests
         MakeGif(Path.Combine(ServerFolder, "zi/2004/zi040902.gif"))
         File.WriteAllText(SettingsFile, "[USR]" & vbLf & "ComboBoxValue=Ziggy" & vbLf & "CalendarValue=2004-09-02" & vbLf & "Interval=7000" & vbLf & "DelCache=True" & vbLf &
                           "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & Port & vbLf)
-        Using WindowManager As Process = Process.Start("openbox")
+        Using WindowManager As Process = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False, .RedirectStandardError = True})
+            Pump(10000, Function() Run("wmctrl", "-m") <> "")
             Dim Program As Process = StartProgram("ComiX.exe", "ComiX")
             Assert.True(File.Exists(Cached("Ziggy/2004/zi040902.gif")))
-            Process.Start("wmctrl", "-c ComiX").WaitForExit()
+            Run("wmctrl", "-c ComiX")
             Assert.True(Program.WaitForExit(10000))
             WindowManager.Kill()
         End Using
@@ -197,7 +198,7 @@ Public Class ComiXTests
         Main.tsAbout.PerformClick()
         Dim Window As About = Application.OpenForms.OfType(Of About).Single
         Assert.True(Window.Visible)
-        Assert.Equal(FileVersionInfo.GetVersionInfo(GetType(GUI).Assembly.Location).ProductVersion, Window.lbVer.Text)
+        Assert.Equal(Application.ProductVersion, Window.lbVer.Text)
     End Sub
 
 End Class

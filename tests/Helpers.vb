@@ -15,7 +15,7 @@ Public Module Helpers
 
     Sub New()
         Directory.CreateDirectory(ServerFolder)
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Directory.Delete(ServerFolder, True)
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Directory.Delete(ServerFolder, True)
         Environment.SetEnvironmentVariable("http_proxy", "http://localhost:" & Port)
         Dim Server As New Thread(Sub() ComicsServer.ComicsServer.Main({CStr(Port), ServerFolder}))
         Server.IsBackground = True
@@ -60,9 +60,14 @@ Public Module Helpers
     End Function
 
     Public Function Xdotool(ByVal Arguments As String) As String
-        Using Tool As Process = Process.Start(New ProcessStartInfo("xdotool", Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Xdotool = Tool.StandardOutput.ReadToEnd.Trim
-            Tool.WaitForExit()
+        Return Run("xdotool", Arguments)
+    End Function
+
+    ''' <summary>Runs a tool from Debian's packages and returns what it printed.</summary>
+    Public Function Run(ByVal Tool As String, ByVal Arguments As String) As String
+        Using Child As Process = Process.Start(New ProcessStartInfo(Tool, Arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Run = Child.StandardOutput.ReadToEnd.Trim
+            Child.WaitForExit()
         End Using
     End Function
 
