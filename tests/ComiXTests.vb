@@ -10,6 +10,7 @@ Public Class ComiXTests
 
     Private Main As GUI
     Private ReadOnly SettingsFile As String = Path.Combine(Here, "settings.ini")
+    Private ReadOnly ProxySection As String = "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & Port & vbLf
 
     Public Sub New()
         Reset(Cached(""))
@@ -29,14 +30,12 @@ Public Class ComiXTests
     End Function
 
     ''' <summary>Writes settings.ini with the title, the date and More, then shows the window.</summary>
-    Private Function Open(ByVal Title As String, ByVal Day As Date, Optional ByVal More As String = "") As GUI
-        File.WriteAllText(SettingsFile, "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & Port & vbLf &
-                          "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
+    Private Sub Open(ByVal Title As String, ByVal Day As Date, Optional ByVal More As String = "")
+        File.WriteAllText(SettingsFile, ProxySection & "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
         Main = New GUI
         Main.Show()
         Application.DoEvents()
-        Return Main
-    End Function
+    End Sub
 
     <Fact>
     Public Sub ShowsAStripFetchedThroughTheStandInAndCachesIt()
@@ -166,8 +165,7 @@ Public Class ComiXTests
     <Fact>
     Public Sub ClosingTheWindowSavesTheSettingsForTheNextStartAndDeletesTheCache()
         MakeGif(Path.Combine(ServerFolder, "zi/2004/zi040902.gif"))
-        File.WriteAllText(SettingsFile, "[USR]" & vbLf & "ComboBoxValue=Ziggy" & vbLf & "CalendarValue=2004-09-02" & vbLf & "Interval=7000" & vbLf & "DelCache=True" & vbLf &
-                          "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & Port & vbLf)
+        File.WriteAllText(SettingsFile, "[USR]" & vbLf & "ComboBoxValue=Ziggy" & vbLf & "CalendarValue=2004-09-02" & vbLf & "Interval=7000" & vbLf & "DelCache=True" & vbLf & ProxySection)
         Using WindowManager As Process = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False, .RedirectStandardError = True})
             Pump(10000, Function() Run("wmctrl", "-m") <> "")
             Dim Program As Process = StartProgram("ComiX.exe", "ComiX")

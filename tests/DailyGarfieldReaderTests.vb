@@ -25,12 +25,11 @@ Public Class DailyGarfieldReaderTests
         Return Path.Combine(Here, "Garfield", Name)
     End Function
 
-    Private Function Open() As frmDGR
+    Private Sub Open()
         Reader = New frmDGR
         Reader.Show()
         Application.DoEvents()
-        Return Reader
-    End Function
+    End Sub
 
     <Fact>
     Public Sub StartWithNothingSavedShowsTodaysStripAt100By100()
