@@ -1,5 +1,7 @@
 Imports ComiX
 Imports INISettings
+Imports System.Net
+Imports System.Threading
 
 ''' <summary>
 ''' ComiX's jobs through its real GUI form. Each test starts with no cache and a settings.ini whose
@@ -49,6 +51,43 @@ Public Class ComiXTests
         Assert.Equal(2560, New FileInfo(Cached("Garfield/2004/ga040902.gif")).Length)
     End Sub
 
+    <Fact>
+    Public Sub AProxyThatAsksForCredentialsGetsTheUserNameAndPassword()
+        MakeGif(Path.Combine(ServerFolder, "ga/2004/ga040902.gif"))
+        Dim Proxy As New HttpListener
+        Dim ProxyPort As Integer = FreePort()
+        Proxy.Prefixes.Add("http://+:" & ProxyPort & "/")
+        Proxy.Start()
+        Dim Answer As New Thread(Sub()
+                                     Try
+                                         Do
+                                             Dim Context As HttpListenerContext = Proxy.GetContext()
+                                             Dim Strip As String = ServerFolder & Context.Request.Url.AbsolutePath.Substring("/comics".Length)
+                                             If Context.Request.Headers("Proxy-Authorization") <> "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("reader:secret")) Then
+                                                 Context.Response.StatusCode = 407
+                                                 Context.Response.AddHeader("Proxy-Authenticate", "Basic realm=""comics""")
+                                             ElseIf File.Exists(Strip) Then
+                                                 Dim Data() As Byte = File.ReadAllBytes(Strip)
+                                                 Context.Response.ContentLength64 = Data.Length
+                                                 Context.Response.OutputStream.Write(Data, 0, Data.Length)
+                                             Else
+                                                 Context.Response.StatusCode = 404
+                                             End If
+                                             Context.Response.Close()
+                                         Loop
+                                     Catch ex As Exception
+                                     End Try
+                                 End Sub) With {.IsBackground = True}
+        Answer.Start()
+        File.WriteAllText(SettingsFile, "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & ProxyPort & vbLf & "UserName=reader" & vbLf &
+                          "Password=secret" & vbLf & "Domain=" & vbLf & "[USR]" & vbLf & "ComboBoxValue=Garfield" & vbLf & "CalendarValue=2004-09-01" & vbLf)
+        Main = New GUI
+        Main.Show()
+        Main.MC.Value = #9/2/2004#
+        Proxy.Close()
+        Assert.Equal("ga040902.gif", Main.tsFileName.Text)
+    End Sub
+
     <Theory>
     <InlineData(1024, 1, " b")>
     <InlineData(1048577, 1048576, " mb")>
@@ -77,6 +116,10 @@ Public Class ComiXTests
         Main.tsCB.SelectedItem = "»»» G «««"
         Assert.Null(Main.pCS.Image)
         Assert.Equal("", Main.tsFileName.Text)
+        Main.tsBack.PerformClick()
+        Assert.Equal(Main.MC.MinDate, Main.MC.Value.Date)
+        Main.tsNext.PerformClick()
+        Assert.Equal(Date.Today, Main.MC.Value.Date)
     End Sub
 
     <Fact>
@@ -142,9 +185,11 @@ Public Class ComiXTests
     <Fact>
     Public Sub CopyPutsTheShownStripOnTheClipboard()
         MakeGif(Cached("Garfield/2004/ga040902.gif"))
-        Open("Garfield", #9/2/2004#)
+        Open("Garfield", #9/1/2004#)
         Clipboard.Clear()
+        Main.mmCopy.PerformClick()
         Assert.False(Clipboard.ContainsImage())
+        Main.MC.Value = #9/2/2004#
         Main.mmCopy.PerformClick()
         Assert.True(Clipboard.ContainsImage())
     End Sub

@@ -23,7 +23,7 @@ Public Module Helpers
         Thread.Sleep(500)
     End Sub
 
-    Private Function FreePort() As Integer
+    Public Function FreePort() As Integer
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
         Probe.Start()
         FreePort = CType(Probe.LocalEndpoint, IPEndPoint).Port

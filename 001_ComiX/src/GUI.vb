@@ -404,6 +404,7 @@ Public Class GUI
         Try
 
             'Clear Picture
+            If pCS.Image IsNot Nothing Then pCS.Image.Dispose()
             pCS.Image = Nothing
 
             'Clear SB Items Text
@@ -1226,9 +1227,8 @@ Public Class GUI
 
             Dim IStream As Stream
             ' FileMode.Create makes or truncates the file before any request goes out, so a failed
-            ' download leaves an empty file behind. GetComics deletes files of 0 or 1 byte for
-            ' that reason. The folder must already exist, because FileMode.Create does not create
-            ' folders.
+            ' download removes it again in the Catch. The folder must already exist, because
+            ' FileMode.Create does not create folders.
             fStream = New FileStream(FileName, FileMode.Create)
             ' An upper bound of 999 gives 1000 bytes, which matches the count passed to Read.
             Dim InOutBuffer(999) As Byte
@@ -1243,9 +1243,9 @@ Public Class GUI
                 ' A missing Domain key yields the default of a single space. That is not empty, so
                 ' the three-part credential is used with the space as the domain.
                 If Not pDomain = "" Then
-                    URLReq.Credentials = New Net.NetworkCredential(pUserName, pPassword, pDomain)
+                    URLReq.Proxy.Credentials = New Net.NetworkCredential(pUserName, pPassword, pDomain)
                 Else
-                    URLReq.Credentials = New Net.NetworkCredential(pUserName, pPassword)
+                    URLReq.Proxy.Credentials = New Net.NetworkCredential(pUserName, pPassword)
                 End If
             End If
 
@@ -1282,8 +1282,13 @@ Public Class GUI
 
             Return True
         Catch ex As Exception
-            ' Closing releases the handle, so GetComics can delete the empty or partial file.
-            If fStream IsNot Nothing Then fStream.Close()
+            ' The response and the file are closed, and the empty or partial file is removed so a
+            ' later visit downloads it again.
+            If URLRes IsNot Nothing Then URLRes.Close()
+            If fStream IsNot Nothing Then
+                fStream.Close()
+                File.Delete(FileName)
+            End If
             Return False
         End Try
     End Function
@@ -1335,8 +1340,8 @@ Public Class GUI
                 pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)))
             Else
                 ' go_File has not read its length yet, so the checks after the download see the
-                ' new file's size. If DDL could not even create the file, reading Length raises
-                ' and the Catch ends the method.
+                ' new file's size. If the download failed, DDL has removed the file, so reading
+                ' Length raises and the Catch ends the method.
                 If Not System.IO.File.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName) Then
                     ' The year folder is created on first use for each title and year.
                     If System.IO.Directory.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR) Then
@@ -1352,7 +1357,7 @@ Public Class GUI
 
                     'Check 0 bytes
                     If go_File.Length = 0 Then
-                        ' A failed download leaves an empty file; removing it lets a later visit
+                        ' An empty answer leaves an empty file; removing it lets a later visit
                         ' try again.
                         System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
                     ElseIf go_File.Length = 1 Then
@@ -1404,20 +1409,18 @@ Public Class GUI
     Private Sub tsBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsBack.Click
         ' Setting MC.Value raises ValueChanged at once, so by the next line MC_ValueChanged has
         ' already loaded the strip for the new day, or failed to. An empty tsFileName means
-        ' nothing was shown, and the method calls itself to try the day before. A Sunday-only
-        ' title can nest up to six calls per click. The walk stops at the first day with a strip,
-        ' or when MC.Value rejects the date, which the Catch absorbs.
+        ' nothing was shown, and the loop tries the day before. The walk stops at the first day
+        ' with a strip, or when MC.Value rejects the date, which the Catch absorbs.
         Try
 
-            ' Go to the previous date
-            MC.Value = Date.FromOADate(MC.Value.ToOADate - 1)
+            Do
+                ' Go to the previous date
+                MC.Value = Date.FromOADate(MC.Value.ToOADate - 1)
 
-            ' Nothing compares equal to an empty string in Visual Basic, so the text cleared by
-            ' MC_ValueChanged counts as no file here.
-            If SB.Items("tsFileName").Text = Nothing Then
+                ' Nothing compares equal to an empty string in Visual Basic, so the text cleared by
+                ' MC_ValueChanged counts as no file here.
                 'If file doesnt exist, then go back another day
-                tsBack_Click(sender, e)
-            End If
+            Loop While SB.Items("tsFileName").Text = Nothing
 
         Catch ex As Exception
         End Try
@@ -1429,13 +1432,12 @@ Public Class GUI
         ' the Catch ends the walk. Next from today leaves the date and the strip unchanged.
         Try
 
-            ' Go to the next date
-            MC.Value = Date.FromOADate(MC.Value.ToOADate + 1)
+            Do
+                ' Go to the next date
+                MC.Value = Date.FromOADate(MC.Value.ToOADate + 1)
 
-            If SB.Items("tsFileName").Text = Nothing Then
                 'If file doesnt exist, then go next another day
-                tsNext_Click(sender, e)
-            End If
+            Loop While SB.Items("tsFileName").Text = Nothing
 
         Catch ex As Exception
         End Try
@@ -1597,7 +1599,7 @@ Public Class GUI
     End Sub
 
     Private Sub mmCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mmCopy.Click
-        Clipboard.SetImage(pCS.Image)
+        If pCS.Image IsNot Nothing Then Clipboard.SetImage(pCS.Image)
     End Sub
 
     Private Sub tsDonate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsDonate.Click

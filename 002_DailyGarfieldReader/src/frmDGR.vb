@@ -22,7 +22,7 @@ Public Class frmDGR
             ' chosen.
             gCal.MaxDate = Date.Today
             ' This creates the key on first run, so OpenSubKey below never returns Nothing.
-            dgr = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\DGR")
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\DGR").Close()
             dgr = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\DGR", False)
 
             ' The defaults apply when nothing has been saved yet.
@@ -55,6 +55,7 @@ Public Class frmDGR
         Dim GressioneDir As String      'Download Directory
         Dim GURL As String              'Garfield Image URL
         Dim wC As System.Net.WebClient  'Web Client
+        Dim Shown As Image = pGarfield.Image    'Strip shown before
 
         Try
 
@@ -87,6 +88,9 @@ Public Class frmDGR
             Me.Width = pGarfield.Image.PhysicalDimension.Width + 10
             Me.Height = pGarfield.Image.PhysicalDimension.Height + 78
 
+            ' The strip shown before is released once the new one is in place.
+            If Shown IsNot Nothing Then Shown.Dispose()
+
         Catch ex As Exception
             ' Any failure, such as a network error or a file that is not an image, shows the gPic
             ' picture instead of the strip.
@@ -98,7 +102,7 @@ Public Class frmDGR
     Private Sub cExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cExit.Click
         Dim dgr As Microsoft.Win32.RegistryKey
         Try
-            dgr = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\DGR")
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\DGR").Close()
             ' This key is opened writable because SetValue needs write access.
             dgr = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\DGR", True)
 
