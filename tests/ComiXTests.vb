@@ -32,8 +32,8 @@ Public Class ComiXTests
     End Function
 
     ''' <summary>Writes settings.ini with the title, the date and More, then shows the window.</summary>
-    Private Sub Open(ByVal Title As String, ByVal Day As Date, Optional ByVal More As String = "")
-        File.WriteAllText(SettingsFile, ProxySection & "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
+    Private Sub Open(ByVal Title As String, ByVal Day As Date, Optional ByVal More As String = "", Optional ByVal Proxy As String = Nothing)
+        File.WriteAllText(SettingsFile, If(Proxy, ProxySection) & "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
         Main = New GUI
         Main.Show()
         Application.DoEvents()
@@ -62,27 +62,20 @@ Public Class ComiXTests
                                      Try
                                          Do
                                              Dim Context As HttpListenerContext = Proxy.GetContext()
-                                             Dim Strip As String = ServerFolder & Context.Request.Url.AbsolutePath.Substring("/comics".Length)
-                                             If Context.Request.Headers("Proxy-Authorization") <> "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("reader:secret")) Then
+                                             If Context.Request.Headers("Proxy-Authorization") = "Basic " & Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("reader:secret")) Then
+                                                 ComicsServer.ComicsServer.Answer(Context, ServerFolder)
+                                             Else
                                                  Context.Response.StatusCode = 407
                                                  Context.Response.AddHeader("Proxy-Authenticate", "Basic realm=""comics""")
-                                             ElseIf File.Exists(Strip) Then
-                                                 Dim Data() As Byte = File.ReadAllBytes(Strip)
-                                                 Context.Response.ContentLength64 = Data.Length
-                                                 Context.Response.OutputStream.Write(Data, 0, Data.Length)
-                                             Else
-                                                 Context.Response.StatusCode = 404
+                                                 Context.Response.Close()
                                              End If
-                                             Context.Response.Close()
                                          Loop
                                      Catch ex As Exception
                                      End Try
                                  End Sub) With {.IsBackground = True}
         Answer.Start()
-        File.WriteAllText(SettingsFile, "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & ProxyPort & vbLf & "UserName=reader" & vbLf &
-                          "Password=secret" & vbLf & "Domain=" & vbLf & "[USR]" & vbLf & "ComboBoxValue=Garfield" & vbLf & "CalendarValue=2004-09-01" & vbLf)
-        Main = New GUI
-        Main.Show()
+        Open("Garfield", #9/1/2004#, Proxy:="[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & ProxyPort & vbLf &
+             "UserName=reader" & vbLf & "Password=secret" & vbLf & "Domain=" & vbLf)
         Main.MC.Value = #9/2/2004#
         Proxy.Close()
         Assert.Equal("ga040902.gif", Main.tsFileName.Text)

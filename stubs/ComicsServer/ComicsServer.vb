@@ -14,21 +14,25 @@ Public Module ComicsServer
         Listener.Start()
         Console.WriteLine("Serving " & Path.GetFullPath(args(1)) & " on port " & args(0))
         Do
-            Dim Context As HttpListenerContext = Listener.GetContext()
-            Dim Parts() As String = Context.Request.Url.AbsolutePath.Split("/"c)
-            Dim FileName As String = ""
-            If Parts.Length = 5 AndAlso Parts(1) = "comics" Then FileName = Path.Combine(args(1), Parts(2), Parts(3), Parts(4))
-            If File.Exists(FileName) Then
-                Dim Data() As Byte = File.ReadAllBytes(FileName)
-                Context.Response.ContentType = "image/gif"
-                Context.Response.ContentLength64 = Data.Length
-                Context.Response.OutputStream.Write(Data, 0, Data.Length)
-            Else
-                Context.Response.StatusCode = 404
-            End If
-            Console.WriteLine(Context.Request.Url.AbsolutePath & " " & Context.Response.StatusCode)
-            Context.Response.Close()
+            Answer(Listener.GetContext(), args(1))
         Loop
+    End Sub
+
+    ''' <summary>Answers one request with the strip of the folder that its path names, or 404.</summary>
+    Public Sub Answer(ByVal Context As HttpListenerContext, ByVal Folder As String)
+        Dim Parts() As String = Context.Request.Url.AbsolutePath.Split("/"c)
+        Dim FileName As String = ""
+        If Parts.Length = 5 AndAlso Parts(1) = "comics" Then FileName = Path.Combine(Folder, Parts(2), Parts(3), Parts(4))
+        If File.Exists(FileName) Then
+            Dim Data() As Byte = File.ReadAllBytes(FileName)
+            Context.Response.ContentType = "image/gif"
+            Context.Response.ContentLength64 = Data.Length
+            Context.Response.OutputStream.Write(Data, 0, Data.Length)
+        Else
+            Context.Response.StatusCode = 404
+        End If
+        Console.WriteLine(Context.Request.Url.AbsolutePath & " " & Context.Response.StatusCode)
+        Context.Response.Close()
     End Sub
 
 End Module
