@@ -51,8 +51,8 @@ Public Class frmDGR
     End Sub
 
     Private Sub cRead_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cRead.Click
-        Dim Gressione As String         'Image file name
-        Dim GressioneDir As String      'Download Directory
+        Dim ImageFile As String         'Image file name
+        Dim ImageDir As String          'Download Directory
         Dim GURL As String              'Garfield Image URL
         Dim wC As System.Net.WebClient  'Web Client
         Dim Shown As Image = pGarfield.Image    'Strip shown before
@@ -60,28 +60,28 @@ Public Class frmDGR
         Try
 
             GURL = "http://images.ucomics.com/comics/ga/"
-            GressioneDir = gCal.Value.Date.Year & "/"
+            ImageDir = gCal.Value.Date.Year & "/"
             ' For 2 Sep 2004 this gives folder "2004/" and file "ga040902.gif", so the URL ends in
             ' "ga/2004/ga040902.gif" and the local copy goes under Garfield\2004.
-            Gressione = "ga" & Format(gCal.Value.Date, "yyMMdd") & ".gif"
+            ImageFile = "ga" & Format(gCal.Value.Date, "yyMMdd") & ".gif"
 
             wC = New System.Net.WebClient
             ' A strip already in the local folder is shown without downloading it again.
-            If System.IO.File.Exists(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione) Then
+            If System.IO.File.Exists(Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile) Then
                 gPic.Visible = False
                 pGarfield.Visible = True
-                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)))
-            ElseIf System.IO.File.Exists(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione) = False Then
-                If System.IO.Directory.Exists(Application.StartupPath & "\Garfield\" & GressioneDir) Then
-                    wC.DownloadFile(GURL & GressioneDir & Gressione, Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)
-                ElseIf System.IO.Directory.Exists(Application.StartupPath & "\Garfield\" & GressioneDir) = False Then
+                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile)))
+            ElseIf System.IO.File.Exists(Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile) = False Then
+                If System.IO.Directory.Exists(Application.StartupPath & "\Garfield\" & ImageDir) Then
+                    wC.DownloadFile(GURL & ImageDir & ImageFile, Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile)
+                ElseIf System.IO.Directory.Exists(Application.StartupPath & "\Garfield\" & ImageDir) = False Then
                     ' DownloadFile does not create folders, so the year folder must exist first.
-                    System.IO.Directory.CreateDirectory(Application.StartupPath & "\Garfield\" & GressioneDir)
-                    wC.DownloadFile(GURL & GressioneDir & Gressione, Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)
+                    System.IO.Directory.CreateDirectory(Application.StartupPath & "\Garfield\" & ImageDir)
+                    wC.DownloadFile(GURL & ImageDir & ImageFile, Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile)
                 End If
                 gPic.Visible = False
                 pGarfield.Visible = True
-                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & GressioneDir & "\" & Gressione)))
+                pGarfield.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Application.StartupPath & "\Garfield\" & ImageDir & "\" & ImageFile)))
             End If
 
             ' The window follows the image size. A 600x179 strip gives a 610x257 window.
