@@ -1310,11 +1310,11 @@ Public Class GUI
 
             ' Build complete YEAR URL And FOLDER
             Dim go_URL = "http://images.ucomics.com/comics/"
-            ' go_CHR ends in a forward slash for the web address, and go_FOL ends in a backslash
-            ' for go_File. The checks below join go_CHR with a backslash. Windows path handling
+            ' go_YearURL ends in a forward slash for the web address, and go_FOL ends in a backslash
+            ' for go_File. The checks below join go_YearURL with a backslash. Windows path handling
             ' reads the forward slash as a separator and collapses the doubled one, so those paths
             ' name the same file as go_File.
-            Dim go_CHR = MC.Value.Date.Year & "/"
+            Dim go_YearURL = MC.Value.Date.Year & "/"
             Dim go_FOL = CStr(MC.Value.Date.Year) & "\"
 
             ' Local GIF file
@@ -1328,44 +1328,44 @@ Public Class GUI
             ' A cached file of 0 or 1 byte is removed so the next visit downloads it again.
             ' Loading the removed file then fails, the Catch skips the status lines, and the day
             ' counts as having no strip.
-            If System.IO.File.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName) Then
+            If System.IO.File.Exists(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName) Then
                 'Check 0 bytes
                 If go_File.Length = 0 Then
-                    System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                    System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
                 ElseIf go_File.Length = 1 Then
-                    System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                    System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
                 End If
 
                 'File exists. Load image
-                pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)))
+                pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)))
             Else
                 ' go_File has not read its length yet, so the checks after the download see the
                 ' new file's size. If the download failed, DDL has removed the file, so reading
                 ' Length raises and the Catch ends the method.
-                If Not System.IO.File.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName) Then
+                If Not System.IO.File.Exists(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName) Then
                     ' The year folder is created on first use for each title and year.
-                    If System.IO.Directory.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR) Then
+                    If System.IO.Directory.Exists(Application.StartupPath & "\ComiX" & Dir & go_YearURL) Then
                         'Directory exists. Download file
-                        DDL(go_URL & URL & "/" & go_CHR & go_fName, tsPB.Control, Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
-                    ElseIf Not System.IO.Directory.Exists(Application.StartupPath & "\ComiX" & Dir & go_CHR) Then
+                        DDL(go_URL & URL & "/" & go_YearURL & go_fName, tsPB.Control, Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
+                    ElseIf Not System.IO.Directory.Exists(Application.StartupPath & "\ComiX" & Dir & go_YearURL) Then
                         'Create directory
-                        Directory.CreateDirectory(Application.StartupPath & "\ComiX" & Dir & go_CHR)
+                        Directory.CreateDirectory(Application.StartupPath & "\ComiX" & Dir & go_YearURL)
 
                         'Directory created. Download file
-                        DDL(go_URL & URL & "/" & go_CHR & go_fName, tsPB.Control, Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                        DDL(go_URL & URL & "/" & go_YearURL & go_fName, tsPB.Control, Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
                     End If
 
                     'Check 0 bytes
                     If go_File.Length = 0 Then
                         ' An empty answer leaves an empty file; removing it lets a later visit
                         ' try again.
-                        System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                        System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
                     ElseIf go_File.Length = 1 Then
-                        System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)
+                        System.IO.File.Delete(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)
                     End If
 
                     'Load Image
-                    pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_CHR & "\" & go_fName)))
+                    pCS.Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(Application.StartupPath & "\ComiX" & Dir & go_YearURL & "\" & go_fName)))
                 End If
             End If
 
