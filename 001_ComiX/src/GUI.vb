@@ -1315,7 +1315,7 @@ Public Class GUI
             ' reads the forward slash as a separator and collapses the doubled one, so those paths
             ' name the same file as go_File.
             Dim go_YearURL = MC.Value.Date.Year & "/"
-            Dim go_FOL = CStr(MC.Value.Date.Year) & "\"
+            Dim go_FOL = MC.Value.Date.Year & "\"
 
             ' Local GIF file
             Dim go_File As New FileInfo(Application.StartupPath & "\ComiX" & Dir & go_FOL & go_fName)
@@ -1375,11 +1375,11 @@ Public Class GUI
             ' shows in bytes and 2560 bytes shows as 2.50 kb. Separators follow the regional
             ' settings.
             If go_File.Length > 1048576 Then
-                FilesSize = FormatNumber((go_File.Length / 1024 / 1024), 2).ToString.Trim & " mb"
+                FilesSize = FormatNumber((go_File.Length / 1024 / 1024), 2).Trim & " mb"
             ElseIf go_File.Length > 1024 Then
-                FilesSize = FormatNumber((go_File.Length / 1024), 2).ToString.Trim & " kb"
+                FilesSize = FormatNumber((go_File.Length / 1024), 2).Trim & " kb"
             Else
-                FilesSize = FormatNumber(go_File.Length, 2).ToString.Trim & " b"
+                FilesSize = FormatNumber(go_File.Length, 2).Trim & " b"
             End If
 
             'Set Status Bar Image Info
@@ -1391,7 +1391,7 @@ Public Class GUI
             SB.Items("tsFileX").Text = pCS.Image.Width & "x" & pCS.Image.Height
 
             'Set Min Form Size
-            MinimumSize = New Size(New Point(560, 200))
+            MinimumSize = New Size(560, 200)
 
             'Set Form Width
             Me.Width = pCS.Image.PhysicalDimension.Width + 8
