@@ -1205,13 +1205,13 @@ Public Class GUI
             End Select
 
         Catch ex As Exception
-            ' Item 0 is tsFileName. Writing the message there also makes tsBack and tsNext treat
-            ' this day as shown and stop on it.
-            SB.Items(0).Text = ex.Message
+            ' Writing the message in tsFileName also makes tsBack and tsNext treat this day as shown
+            ' and stop on it.
+            SB.Items("tsFileName").Text = ex.Message
             ' The match is on the message text, so it only applies where the runtime reports a
             ' null reference in this English wording.
-            If SB.Items(0).Text = "Object reference not set to an instance of an object." Then
-                SB.Items(0).Text = "There is no comic strip today!"
+            If SB.Items("tsFileName").Text = "Object reference not set to an instance of an object." Then
+                SB.Items("tsFileName").Text = "There is no comic strip today!"
             End If
         End Try
     End Sub
@@ -1483,10 +1483,9 @@ Public Class GUI
     End Sub
 
     ''' <summary>
-    ''' Clicking the off-state icon turns the show on. tsSSon_Click then sets these two icons again
-    ''' through item indices 3 and 4.
+    ''' Clicking the off-state icon turns the show on. tsSSon_Click then sets these two icons again.
     ''' </summary>
-    Private Sub tsSSBON_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsSSBon.Click
+    Private Sub tsSSBon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsSSBon.Click
         SB.Items("tsSSBon").Visible = False
         SB.Items("tsSSBoff").Visible = True
 
@@ -1530,10 +1529,8 @@ Public Class GUI
             tsSSon.Visible = False
             tsSSoff.Visible = True
 
-            ' Indices 3 and 4 are tsSSBon and tsSSBoff in the designer's item order. Reordering
-            ' the status strip changes which items these lines hide.
-            SB.Items(3).Visible = False
-            SB.Items(4).Visible = True
+            SB.Items("tsSSBon").Visible = False
+            SB.Items("tsSSBoff").Visible = True
 
             If tsSSback.Checked Then
                 tsBack.Checked = True
@@ -1556,8 +1553,8 @@ Public Class GUI
             tsSSon.Visible = True
             tsSSoff.Visible = False
 
-            SB.Items(3).Visible = True
-            SB.Items(4).Visible = False
+            SB.Items("tsSSBon").Visible = True
+            SB.Items("tsSSBoff").Visible = False
 
             tsBack.Checked = False
             tsNext.Checked = False
