@@ -12,7 +12,6 @@ Public Class ComiXTests
 
     Private Main As GUI
     Private ReadOnly SettingsFile As String = Path.Combine(Here, "settings.ini")
-    Private ReadOnly ProxySection As String = "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & Port & vbLf
 
     Public Sub New()
         Reset(Cached(""))
@@ -27,13 +26,18 @@ Public Class ComiXTests
         File.Delete(SettingsFile)
     End Sub
 
+    ''' <summary>A [PROXY] section that sends every request through localhost on that port.</summary>
+    Private Function ProxySection(ByVal OnPort As Integer) As String
+        Return "[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & OnPort & vbLf
+    End Function
+
     Private Function Cached(ByVal Name As String) As String
         Return Path.Combine(Here, "ComiX", Name)
     End Function
 
     ''' <summary>Writes settings.ini with the title, the date and More, then shows the window.</summary>
     Private Sub Open(ByVal Title As String, ByVal Day As Date, Optional ByVal More As String = "", Optional ByVal Proxy As String = Nothing)
-        File.WriteAllText(SettingsFile, If(Proxy, ProxySection) & "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
+        File.WriteAllText(SettingsFile, If(Proxy, ProxySection(Port)) & "[USR]" & vbLf & "ComboBoxValue=" & Title & vbLf & "CalendarValue=" & Day.ToString("yyyy-MM-dd") & vbLf & More)
         Main = New GUI
         Main.Show()
         Application.DoEvents()
@@ -74,8 +78,7 @@ Public Class ComiXTests
                                      End Try
                                  End Sub) With {.IsBackground = True}
         Answer.Start()
-        Open("Garfield", #9/1/2004#, Proxy:="[PROXY]" & vbLf & "UseProxy=True" & vbLf & "Address=localhost" & vbLf & "Port=" & ProxyPort & vbLf &
-             "UserName=reader" & vbLf & "Password=secret" & vbLf & "Domain=" & vbLf)
+        Open("Garfield", #9/1/2004#, Proxy:=ProxySection(ProxyPort) & "UserName=reader" & vbLf & "Password=secret" & vbLf & "Domain=" & vbLf)
         Main.MC.Value = #9/2/2004#
         Proxy.Close()
         Assert.Equal("ga040902.gif", Main.tsFileName.Text)
@@ -203,7 +206,7 @@ Public Class ComiXTests
     <Fact>
     Public Sub ClosingTheWindowSavesTheSettingsForTheNextStartAndDeletesTheCache()
         MakeGif(Path.Combine(ServerFolder, "zi/2004/zi040902.gif"))
-        File.WriteAllText(SettingsFile, "[USR]" & vbLf & "ComboBoxValue=Ziggy" & vbLf & "CalendarValue=2004-09-02" & vbLf & "Interval=7000" & vbLf & "DelCache=True" & vbLf & ProxySection)
+        File.WriteAllText(SettingsFile, "[USR]" & vbLf & "ComboBoxValue=Ziggy" & vbLf & "CalendarValue=2004-09-02" & vbLf & "Interval=7000" & vbLf & "DelCache=True" & vbLf & ProxySection(Port))
         Using WindowManager As Process = Process.Start(New ProcessStartInfo("openbox") With {.UseShellExecute = False, .RedirectStandardError = True})
             Pump(10000, Function() Run("wmctrl", "-m") <> "")
             Dim Program As Process = StartProgram("ComiX.exe", "ComiX")
